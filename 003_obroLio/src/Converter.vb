@@ -25,6 +25,7 @@ Friend Class Converter
     Private _Licencer As Licencer = Nothing
     Private _FiscalDate As Date = Date.MinValue
     Private _IsInitialized As Boolean = False
+    Private _DataBaseCreated As Boolean = False
 
     Friend Sub New(ByVal FiscalDate As Date)
         MyBase.New()
@@ -95,6 +96,15 @@ Friend Class Converter
                 End Try
             End If
             Return _Messenger
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' True when Init made a new database.
+    ''' </summary>
+    Friend ReadOnly Property DataBaseCreated As Boolean
+        Get
+            Return _DataBaseCreated
         End Get
     End Property
 
@@ -355,7 +365,7 @@ Friend Class Converter
         Try
             ' ReadParams has to run before GetLicence.
             Me.Licencer.ReadParams()
-            Dim LicenceData As Licencer.LicenceData = Me.Licencer.GetLicence()
+            Dim LicenceData As Licencer.GetLicenceResult = Me.Licencer.GetLicence("")
             If LicenceData.LicenceIsValid = False Then
                 Result = False
                 Me.Protocol.AddLogEntry(ProtocolStatus.StatusError, "Die Lizenz ist leider ungültig." & vbCrLf &
@@ -435,8 +445,17 @@ Friend Class Converter
         End If
     End Sub
 
+    ''' <summary>
+    ''' A new database gets its one settings row, without DBNull in any column.
+    ''' </summary>
     Friend Sub CreateDatabase(ByVal DataSetToFill As DataSet)
         Dim _DataBase As DataBase = CType(DataSetToFill, DataBase)
+        Dim Settings As DataBase.tabSettingsRow = _DataBase.tabSettings.NewtabSettingsRow
+        For Each Column As DataColumn In _DataBase.tabSettings.Columns
+            Settings(Column) = If(Column.DataType Is GetType(String), "", Convert.ChangeType(0, Column.DataType))
+        Next
+        _DataBase.tabSettings.AddtabSettingsRow(Settings)
+        _DataBaseCreated = True
     End Sub
 
     Private Function UpdateDataBase(ByVal DatasetFileName As String,
@@ -483,6 +502,21 @@ Friend Class Converter
             Return ""
         End Get
     End Property
+
+    Friend Enum MessageMap
+        ErrorLicenceCanNotRead = 28
+        ErrorLicenceDateExceeded = 34
+        ErrorLicenceCheckFailed = 35
+        ConverterInitFailed = 36
+        ConverterReadParamFailed = 47
+    End Enum
+
+    Friend Class ConverterInitFailedException
+        Inherits ApplicationException
+        Public Sub New(ByVal Message As String)
+            MyBase.New(Message)
+        End Sub
+    End Class
 
 #Region "IDisposable Support"
     Private _DisposedValue As Boolean = False ' Dient zur Erkennung redundanter Aufrufe.
