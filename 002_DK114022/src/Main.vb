@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.ComponentModel
 Imports System.Data.SqlClient
 Imports Dekodi.GUI.Resources.Images32
-Imports dekodiUniversal.Strings
+Imports ixnoviaUniversal.Strings
 Public Class Main
     Private _Converter As Converter = Nothing
     Private _Settings As Settings = Nothing
@@ -48,7 +48,8 @@ Public Class Main
             _IsInitialized = True
             _Settings = _Converter.Settings
             _ErrorProvider = New ErrorProvider
-            _ErrorProvider.BlinkRate = 0
+            ' Never blink; Mono's ErrorProvider throws on a BlinkRate of 0, the .NET way to say so.
+            _ErrorProvider.BlinkStyle = ErrorBlinkStyle.NeverBlink
             ' Marks the loaded values as original, so the Cancel button's RejectChanges returns to
             ' them rather than to an earlier state.
             _Converter.Settings.SettingsRow.AcceptChanges()
@@ -140,7 +141,7 @@ Public Class Main
         End With
         With TextBoxDekodiWebServicesTimeOut.DataBindings
             .Clear()
-            .Add(New System.Windows.Forms.Binding("Text", _Settings.SettingsRow, "DekodiWebServicesTimeOut"))
+            .Add(New System.Windows.Forms.Binding("Text", _Settings.SettingsRow, "IxnoviaWebServicesTimeOut"))
         End With
         With TextBoxArchiveFolder.DataBindings
             .Clear()
@@ -208,7 +209,7 @@ Public Class Main
     Private Sub frmMain_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles Me.KeyPress
         ' Interne Funktionen ausführen
         If e.KeyChar = "@" Then
-            Dim dlg As New dekodiUniversal.dlgGetPassword
+            Dim dlg As New ixnoviaUniversal.dlgGetPassword
             dlg.Prompt = "Passwort interner Bereich:"
             Dim Again As Boolean = True
             While Again

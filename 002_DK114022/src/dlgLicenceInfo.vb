@@ -40,7 +40,7 @@ Public Class dlgLicenceInfo
                     IsRead = True
                     LabelCustomerNoInfo.Text = _Licenser.CustomerNo.ToString
                     LabelCustomerNameInfo.Text = _Licenser.CustomerName
-                    Converter.Messenger.Message(8).Show()
+                    Converter.Messenger.Message(48).Show()
                 Else
                     If Converter.Messenger.Message(46).Show(Result.MessageToShow) <> MsgBoxResult.Yes Then
                         IsRead = True
@@ -62,23 +62,23 @@ Public Class dlgLicenceInfo
         If LicenceBridgingCode <> "" Then
             Try
                 ' Setting the code may throw. Two known exception types get their own messages;
-                ' any other exception shows its text through message 12.
+                ' any other exception shows its text through message 52.
                 _Licenser.LicenceBridgingCode = LicenceBridgingCode
                 ' The result reads as day.month.year, then hours:minutes, then " Uhr.".
                 Dim BridgeTimeString As String = Format(_Licenser.ByPassLicencingUntilDateTime, "dd.MM.yyyy") & ", " &
                         Format(_Licenser.ByPassLicencingUntilDateTime, "HH:mm") & " Uhr."
-                Converter.Messenger.Message(9).Show(BridgeTimeString)
+                Converter.Messenger.Message(49).Show(BridgeTimeString)
             Catch ex As Exception
                 Dim IsKnown As Boolean = False
                 If TypeOf ex Is Licenser.LicenceBridgingCodeIsInvalidException Then
                     IsKnown = True
-                    Converter.Messenger.Message(10).Show()
+                    Converter.Messenger.Message(50).Show()
                 End If
                 If TypeOf ex Is Licenser.LicenceBridgingCodeTimeExceededException Then
                     IsKnown = True
-                    Converter.Messenger.Message(11).Show()
+                    Converter.Messenger.Message(51).Show()
                 End If
-                If Not IsKnown Then Converter.Messenger.Message(12).Show(ex.Message)
+                If Not IsKnown Then Converter.Messenger.Message(52).Show(ex.Message)
             End Try
         End If
     End Sub
