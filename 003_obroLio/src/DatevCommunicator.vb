@@ -166,7 +166,7 @@ Friend Class DatevCommunicator
     ''' TimeoutSeconds (0: no limit).
     ''' </summary>
     Private Function RunDatevTool(ByVal ToolName As String, ByVal Arguments As String, ByVal TimeoutSeconds As Integer) As Integer
-        Dim ToolFile As String = Settings.DatevProgFolder.Trim & "\" & ToolName
+        Dim ToolFile As String = Path.Combine(Settings.DatevProgFolder.Trim, ToolName)
         If Settings.LogDatevCalls Then _Converter.Protocol.AddLogEntry(ProtocolStatus.StatusOk, "Datev-Aufruf: " & ToolFile & " " & Arguments)
         Try
             Using Tool As Process = Process.Start(New ProcessStartInfo(ToolFile, Arguments) With {.UseShellExecute = False, .CreateNoWindow = True})
