@@ -1,6 +1,6 @@
 ''' <summary>
-''' Closes every modal dialog that opens while it runs (message boxes, the splash, the program's
-''' dialogs), so no test waits on one; keeps the text each message box showed.
+''' Closes each modal dialog that opens while it runs (message boxes, the splash, the program's
+''' dialogs), so no test waits on one; keeps each dialog's title and each message box's text.
 ''' </summary>
 Friend Class ModalAnswerer
     Implements IDisposable
@@ -9,6 +9,7 @@ Friend Class ModalAnswerer
     Private ReadOnly _Answer As Func(Of Form, Boolean)
 
     Friend ReadOnly Property Messages As New List(Of String)
+    Friend ReadOnly Property Titles As New List(Of String)
 
     ''' <summary>
     ''' Answer may act on a dialog and return True when it closed it itself.
@@ -19,12 +20,68 @@ Friend Class ModalAnswerer
     End Sub
 
     Private Sub Tick(ByVal sender As Object, ByVal e As EventArgs) Handles _Timer.Tick
-        For Each Dialog As Form In Application.OpenForms.Cast(Of Form).Where(Function(OpenForm) OpenForm.Modal).ToList
-            Dim TextField = Dialog.GetType.GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
-            If TextField IsNot Nothing Then Messages.Add(CStr(TextField.GetValue(Dialog)))
-            If _Answer Is Nothing OrElse Not _Answer(Dialog) Then Dialog.Close()
-        Next
+        Dim Dialog As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(OpenForm) OpenForm.Modal AndAlso OpenForm.Visible)
+        If Dialog Is Nothing Then Exit Sub
+        Titles.Add(Dialog.Text)
+        Dim TextField = Dialog.GetType.GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+        If TextField IsNot Nothing Then Messages.Add(CStr(TextField.GetValue(Dialog)))
+        If _Answer IsNot Nothing AndAlso _Answer(Dialog) Then Exit Sub
+        Dim Button As Button = Dialog.Controls.OfType(Of Button).FirstOrDefault
+        If TextField IsNot Nothing AndAlso Button IsNot Nothing Then Button.PerformClick() Else Dialog.Close()
     End Sub
+
+    ''' <summary>
+    ''' The common dialog (folder or file dialog) that shows Dialog, or Nothing.
+    ''' </summary>
+    Friend Shared Function CommonDialogOf(ByVal Dialog As Form) As CommonDialog
+        Dim FormType As Type = Dialog.GetType
+        While FormType IsNot Nothing
+            For Each Field In FormType.GetFields(Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+                If TypeOf Field.GetValue(Dialog) Is CommonDialog Then Return CType(Field.GetValue(Dialog), CommonDialog)
+            Next
+            FormType = FormType.BaseType
+        End While
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' An answer that picks Folder in a folder dialog and confirms it.
+    ''' </summary>
+    Friend Shared Function ChooseFolder(ByVal Folder As String) As Func(Of Form, Boolean)
+        Return Function(Dialog)
+                   Dim Browser As FolderBrowserDialog = TryCast(CommonDialogOf(Dialog), FolderBrowserDialog)
+                   If Browser Is Nothing Then Return False
+                   Browser.SelectedPath = Folder
+                   CType(Dialog.AcceptButton, Button).PerformClick()
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>
+    ''' An answer that types Text into the first text box of the dialog titled Title (or into a
+    ''' file dialog's file name) and confirms it.
+    ''' </summary>
+    Friend Shared Function EnterText(ByVal Title As String, ByVal Text As String) As Func(Of Form, Boolean)
+        Return Function(Dialog)
+                   Dim Files As FileDialog = TryCast(CommonDialogOf(Dialog), FileDialog)
+                   Dim Box As Control
+                   If Files IsNot Nothing Then
+                       Box = CType(GetType(FileDialog).GetField("fileNameComboBox", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(Files), Control)
+                   ElseIf Dialog.Text = Title Then
+                       Box = AllControls(Dialog).OfType(Of TextBox).First
+                   Else
+                       Return False
+                   End If
+                   Box.Text = Text
+                   Dim Accept As Button = If(TryCast(Dialog.AcceptButton, Button), AllControls(Dialog).OfType(Of Button).First(Function(Item) Item.Text = "OK"))
+                   Accept.PerformClick()
+                   Return True
+               End Function
+    End Function
+
+    Private Shared Function AllControls(ByVal Parent As Control) As IEnumerable(Of Control)
+        Return Parent.Controls.Cast(Of Control).SelectMany(Function(Child) {Child}.Concat(AllControls(Child)))
+    End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
         _Timer.Dispose()

@@ -10,7 +10,6 @@ Friend Class InternalFunctions
         ' Fügen Sie Initialisierungen nach dem InitializeComponent()-Aufruf hinzu.
         _Converter = Converter
         Me.CenterToScreen()
-        Me.TopLevel = True
         ' If the stored value is True, setting Checked raises CheckedChanged, which writes the
         ' same value back.
         HoldData.Checked = _Converter.Settings.SettingsRow.HoldData

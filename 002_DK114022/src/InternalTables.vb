@@ -11,7 +11,6 @@ Friend Class InternalTables
         InitializeComponent()
         ' Fügen Sie Initialisierungen nach dem InitializeComponent()-Aufruf hinzu.
         CenterToScreen()
-        TopLevel = True
         _Converter = Converter
         Dim TableNames As New List(Of String)
         Dim tableIndex As Integer = -1
