@@ -143,3 +143,31 @@ Public Class DK114022Tests
         End Using
     End Sub
 End Class
+
+<Collection("SQL")>
+Public Class DK114022SqlTests
+    Private ReadOnly _Sql As SqlServerFixture
+
+    Public Sub New(ByVal Sql As SqlServerFixture)
+        _Sql = Sql
+    End Sub
+
+    <Fact>
+    Public Sub TheSqlConnectionTestReportsItsResult()
+        Dim Folder As String = NewFolder()
+        Using Converter As New obroLio.Converter(Date.Today)
+            Converter.Init(Folder)
+            _Sql.Configure(Converter)
+            Converter.Save(False)
+        End Using
+        Using Answerer As New ModalAnswerer(ModalAnswerer.ChooseFolder(Folder)), Window As New Main
+            Window.Show()
+            Window.ButtonTestSQLServerConnection.PerformClick()
+            Assert.Equal("Die Verbindung zum SQL Server wurde erfolgreich hergestellt.", Answerer.Messages.Last)
+            Window.TextBoxSQLServerLogin.Text = "fremd"
+            Window.ValidateChildren()
+            Window.ButtonTestSQLServerConnection.PerformClick()
+            Assert.StartsWith("Die Verbindung zum SQL Server ist fehlgeschlagen." & vbLf & "Details: Login failed for user 'fremd'.", Answerer.Messages.Last)
+        End Using
+    End Sub
+End Class

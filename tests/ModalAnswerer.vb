@@ -1,6 +1,7 @@
 ''' <summary>
-''' Closes each modal dialog that opens while it runs (message boxes, the splash, the program's
-''' dialogs), so no test waits on one; keeps each dialog's title and each message box's text.
+''' Closes each modal dialog that opens while it runs (message boxes with their last button: OK or
+''' No; the splash and the program's dialogs), so no test waits on one; keeps each dialog's title
+''' and each message box's text.
 ''' </summary>
 Friend Class ModalAnswerer
     Implements IDisposable
@@ -26,7 +27,7 @@ Friend Class ModalAnswerer
         Dim TextField = Dialog.GetType.GetField("msgbox_text", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
         If TextField IsNot Nothing Then Messages.Add(CStr(TextField.GetValue(Dialog)))
         If _Answer IsNot Nothing AndAlso _Answer(Dialog) Then Exit Sub
-        Dim Button As Button = Dialog.Controls.OfType(Of Button).FirstOrDefault
+        Dim Button As Button = Dialog.Controls.OfType(Of Button).LastOrDefault
         If TextField IsNot Nothing AndAlso Button IsNot Nothing Then Button.PerformClick() Else Dialog.Close()
     End Sub
 
@@ -52,29 +53,33 @@ Friend Class ModalAnswerer
                    Dim Browser As FolderBrowserDialog = TryCast(CommonDialogOf(Dialog), FolderBrowserDialog)
                    If Browser Is Nothing Then Return False
                    Browser.SelectedPath = Folder
-                   CType(Dialog.AcceptButton, Button).PerformClick()
+                   Dialog.BeginInvoke(New Action(AddressOf CType(Dialog.AcceptButton, Button).PerformClick))
                    Return True
                End Function
     End Function
 
     ''' <summary>
-    ''' An answer that types Text into the first text box of the dialog titled Title (or into a
-    ''' file dialog's file name) and confirms it.
+    ''' An answer that types Text into the first text box of the dialog titled Title and confirms it.
     ''' </summary>
     Friend Shared Function EnterText(ByVal Title As String, ByVal Text As String) As Func(Of Form, Boolean)
         Return Function(Dialog)
-                   Dim Files As FileDialog = TryCast(CommonDialogOf(Dialog), FileDialog)
-                   Dim Box As Control
-                   If Files IsNot Nothing Then
-                       Box = CType(GetType(FileDialog).GetField("fileNameComboBox", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(Files), Control)
-                   ElseIf Dialog.Text = Title Then
-                       Box = AllControls(Dialog).OfType(Of TextBox).First
-                   Else
-                       Return False
-                   End If
-                   Box.Text = Text
+                   If Dialog.Text <> Title Then Return False
+                   AllControls(Dialog).OfType(Of TextBox).First.Text = Text
                    Dim Accept As Button = If(TryCast(Dialog.AcceptButton, Button), AllControls(Dialog).OfType(Of Button).First(Function(Item) Item.Text = "OK"))
-                   Accept.PerformClick()
+                   Dialog.BeginInvoke(New Action(AddressOf Accept.PerformClick))
+                   Return True
+               End Function
+    End Function
+
+    ''' <summary>
+    ''' An answer that types FileName into a file dialog and confirms it.
+    ''' </summary>
+    Friend Shared Function ChooseFile(ByVal FileName As String) As Func(Of Form, Boolean)
+        Return Function(Dialog)
+                   Dim Files As FileDialog = TryCast(CommonDialogOf(Dialog), FileDialog)
+                   If Files Is Nothing Then Return False
+                   CType(GetType(FileDialog).GetField("fileNameComboBox", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(Files), Control).Text = FileName
+                   Dialog.BeginInvoke(New Action(AddressOf CType(Dialog.AcceptButton, Button).PerformClick))
                    Return True
                End Function
     End Function

@@ -52,7 +52,7 @@ Public Class Sheets
         MyBase.Add(New Worksheet)
     End Sub
 
-    Default Public Overloads ReadOnly Property Item(ByVal Index As Object) As Object
+    Default Public Shadows ReadOnly Property Item(ByVal Index As Object) As Object
         Get
             Return MyBase.Item(CInt(Index) - 1)
         End Get
