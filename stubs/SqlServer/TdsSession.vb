@@ -2,7 +2,6 @@
 ' sp_executesql, attention), each statement run on SQLite.
 Imports System.IO
 Imports System.Net.Sockets
-Imports System.Numerics
 Imports System.Text
 Imports Mono.Data.Sqlite
 
@@ -31,7 +30,7 @@ Friend Class TdsSession
                 Select Case Message.Item1
                     Case &H12 : SendPreLogin()
                     Case &H10 : If Not Login(Message.Item2) Then Exit While
-                    Case &H1 : Execute(Encoding.Unicode.GetString(Message.Item2, SkipHeaders(Message.Item2), Message.Item2.Length - SkipHeaders(Message.Item2)), New List(Of SqliteParameter))
+                    Case &H1 : Execute(Encoding.Unicode.GetString(Message.Item2.Skip(SkipHeaders(Message.Item2)).ToArray()), New List(Of SqliteParameter))
                     Case &H3 : ExecuteRpc(Message.Item2)
                     Case &H6 : Send(New TdsWriter().Done(&H20, 0, 0))
                 End Select
@@ -69,14 +68,14 @@ Friend Class TdsSession
         Return True
     End Function
 
-    Private Sub Send(ByVal Writer As TdsWriter, Optional ByVal PacketType As Byte = &H4)
+    Private Sub Send(ByVal Writer As TdsWriter)
         Dim Data As Byte() = Writer.ToArray()
         Dim Offset As Integer = 0
         Dim PacketNo As Byte = 1
         Do
             Dim Size As Integer = Math.Min(PACKETSIZE - 8, Data.Length - Offset)
             Dim Length As Integer = Size + 8
-            Dim Header As Byte() = {PacketType, CByte(If(Offset + Size >= Data.Length, 1, 0)), CByte(Length \ 256), CByte(Length Mod 256), 0, 0, PacketNo, 0}
+            Dim Header As Byte() = {&H4, CByte(If(Offset + Size >= Data.Length, 1, 0)), CByte(Length \ 256), CByte(Length Mod 256), 0, 0, PacketNo, 0}
             _Stream.Write(Header, 0, 8)
             _Stream.Write(Data, Offset, Size)
             Offset += Size

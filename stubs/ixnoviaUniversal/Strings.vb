@@ -1,5 +1,4 @@
 ' Stand-in for the maker's library ixnoviaUniversal: string encryption and version texts.
-Imports System.IO
 Imports System.Security.Cryptography
 Imports System.Text
 
