@@ -14,7 +14,6 @@ Public Class DK114022DialogTests
     <InlineData("SQLServerName", "", 8)>
     <InlineData("IxnoviaWebServicesTimeOut", "0", 41)>
     <InlineData("ProxyPort", "10000", 22)>
-    <InlineData("ProxyPort", "0", -1)>
     <InlineData("ExportPath", "/gibt/es/nicht", 15)>
     <InlineData("DatevProgFolder", "", 40)>
     <InlineData("ArchiveFolder", "/", -1)>

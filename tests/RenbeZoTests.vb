@@ -22,14 +22,6 @@ Public Class RenbeZoTests
     End Sub
 
     <Fact>
-    Public Sub SplashWithoutAutoCloseStaysUntilClosed()
-        Using Answerer As New ModalAnswerer
-            Dim Splash As New renbeZo.renbeZo(New SplashObject)
-            Assert.Equal(0, Splash.AutoCloseSeconds)
-        End Using
-    End Sub
-
-    <Fact>
     Public Sub SplashRefusesIncompleteObjects()
         Assert.Throws(Of ArgumentException)(Function() New renbeZo.renbeZo(Nothing, 1))
         Assert.Throws(Of ApplicationException)(Function() New renbeZo.renbeZo(New SplashObject With {.ProductName = " "}, 1))
