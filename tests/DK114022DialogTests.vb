@@ -82,6 +82,15 @@ Public Class DK114022DialogTests
         Dim Sheet As String() = File.ReadAllLines(Microsoft.Office.Interop.Excel.Application.OutputFile)
         Assert.StartsWith("DatevBeraterNr" & vbTab & "MandantenNr" & vbTab, Sheet(0))
         Assert.StartsWith("1001" & vbTab & "0" & vbTab, Sheet(1))
-        Assert.Contains("A1:AB3 xlEdgeLeft.LineStyle=xlContinuous", Sheet)
+        Assert.Contains("A1:AB2 xlEdgeLeft.LineStyle=xlContinuous", Sheet)
+
+        Using Grid As New DataGridView
+            Grid.Columns.Add(New DataGridViewTextBoxColumn With {.ValueType = GetType(Decimal)})
+            Grid.Columns(0).DefaultCellStyle.Format = "C"
+            Grid.Rows.Add(12.5D)
+            Dim Running As Integer = Microsoft.Office.Interop.Excel.Application.Running.Count
+            Assert.ThrowsAny(Of FormatException)(Sub() Universal.DataGridViewToExcel(Grid, False))
+            Assert.Equal(Running, Microsoft.Office.Interop.Excel.Application.Running.Count)
+        End Using
     End Sub
 End Class

@@ -169,5 +169,21 @@ Public Class DK114022SqlTests
             Window.ButtonTestSQLServerConnection.PerformClick()
             Assert.StartsWith("Die Verbindung zum SQL Server ist fehlgeschlagen." & vbLf & "Details: Login failed for user 'fremd'.", Answerer.Messages.Last)
         End Using
+
+        ' The stored placeholder "leer" is an empty password, for the test button as for obroLio.
+        Using WithoutPassword As New SqlServerFixture("")
+            Folder = NewFolder()
+            Using Converter As New obroLio.Converter(Date.Today)
+                Converter.Init(Folder)
+                WithoutPassword.Configure(Converter, "leer")
+                Converter.Save(False)
+                Assert.True(Converter.SQLCommunicator.ConnectSQL())
+            End Using
+            Using Answerer As New ModalAnswerer(ModalAnswerer.ChooseFolder(Folder)), Window As New Main
+                Window.Show()
+                Window.ButtonTestSQLServerConnection.PerformClick()
+                Assert.Equal("Die Verbindung zum SQL Server wurde erfolgreich hergestellt.", Answerer.Messages.Last)
+            End Using
+        End Using
     End Sub
 End Class

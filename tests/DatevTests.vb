@@ -108,5 +108,6 @@ Public Class DatevTests
         Dim Protocol As New List(Of String)
         Assert.Equal(1, Incomplete.Transfer("GET", Protocol:=Protocol))
         Assert.Contains("Die Datev-Beraternummer muss angegeben werden. Öffnen Sie hierfür das Programm DK 11402-2.", Protocol)
+        Assert.Equal(1, New TransferSetup(_Sql, Sub(Settings) Settings.SQLServerLogin = "").Transfer("GET"))
     End Sub
 End Class

@@ -80,7 +80,7 @@ Public Class ObroLioStartTests
             Assert.Equal("Typ     ELO_GUID            TabBookingID  ", Lines(0))
             Assert.Equal("Fehler  GUID-1              17", Lines(1))
             Assert.Equal("Fehlertext", Lines(2))
-            Assert.Equal("OK                          0", Lines(4))
+            Assert.Equal("OK                          0", Lines(6))
         End Using
     End Sub
 End Class

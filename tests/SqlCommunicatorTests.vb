@@ -78,6 +78,7 @@ Public Class SqlCommunicatorTests
 
     <Fact>
     Public Sub TheProtocolReachesTabProtocolWithItsClosingRow()
+        _Sql.Execute("DELETE FROM tabProtocol")
         Using Converter As Converter = NewConverter()
             Converter.Protocol.AddLogEntry(3, "GUID-P", ProtocolStatus.StatusError, "Fehler der Buchung")
             Converter.Protocol.AddLogEntry(ProtocolStatus.StatusOk, "Hinweis")

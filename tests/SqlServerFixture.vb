@@ -18,6 +18,10 @@ Public Class SqlServerFixture
     Friend ReadOnly Property ServerName As String
 
     Public Sub New()
+        Me.New(PASSWORD)
+    End Sub
+
+    Friend Sub New(ByVal Password As String)
         Dim Probe As New TcpListener(IPAddress.Loopback, 0)
         Probe.Start()
         Dim Port As Integer = CType(Probe.LocalEndpoint, IPEndPoint).Port
@@ -25,7 +29,7 @@ Public Class SqlServerFixture
         ServerName = "127.0.0.1," & Port
         Dim Bin As String = AppDomain.CurrentDomain.BaseDirectory
         _Server = Process.Start(New ProcessStartInfo(Path.Combine(Bin, "SqlServer.exe"),
-            String.Join(" ", Port, Path.Combine(NewFolder(), DATABASENAME & ".db"), LOGIN, PASSWORD, Path.Combine(Bin, "SQLTables.sql"))) With {.UseShellExecute = False})
+            String.Join(" ", Port, Path.Combine(NewFolder(), DATABASENAME & ".db"), LOGIN, """" & Password & """", Path.Combine(Bin, "SQLTables.sql"))) With {.UseShellExecute = False})
         For Attempt As Integer = 1 To 100
             Try
                 Using Client As New TcpClient("127.0.0.1", Port)

@@ -235,7 +235,7 @@ Public Class Main
     ''' <summary>
     ''' Reads the settings row, not the text boxes. The focused bound box writes to the row when it
     ''' validates on this click. The password box is not bound, so the stored password is the one
-    ''' tested.
+    ''' tested; the placeholder "leer" counts as empty, as in the box.
     ''' </summary>
     Private Sub ButtonTestSQLServerConnection_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonTestSQLServerConnection.Click
         ' Aufbau der SQLSerververbindung
@@ -243,6 +243,7 @@ Public Class Main
         Dim SQLDatabaseName As String = _Settings.SettingsRow.SQLServerDataBaseName
         Dim SQLServerLogin As String = _Settings.SettingsRow.SQLServerLogin
         Dim SQLServerPassword As String = DecryptString(_Converter.CSSLayer, _Settings.SettingsRow.SQLServerPassword.Trim())
+        If SQLServerPassword = "leer" Then SQLServerPassword = ""
         Dim ConnectionBuilder As New SqlConnectionStringBuilder()
         ' The builder setters reject Nothing, hence the empty-string fallbacks.
         ConnectionBuilder.DataSource = If(SQLServerName, "")
@@ -272,9 +273,11 @@ Public Class Main
         dlg.Dispose()
     End Sub
     ''' <summary>
-    ''' Saves like Ok but does not copy the password box into the row.
+    ''' Saves like Ok but does not copy the password box into the row. A tool strip click does not
+    ''' validate the focused box, so that is done first to bring its edit into the row.
     ''' </summary>
     Private Sub ToolStripButtonQuit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonQuit.Click
+        Me.Validate()
         _Converter.DataSet.AcceptChanges()
         _Converter.Save(False)
         Me.Close()

@@ -73,16 +73,20 @@ Friend Class Universal
                 End If
             Next
 
-            If Grid.RowCount > 0 Then
+            ' The new-entry row at the end of an editable grid holds no data and is not exported.
+            Dim DataRowCount As Integer = Grid.RowCount
+            If Grid.NewRowIndex >= 0 Then DataRowCount -= 1
+            If DataRowCount > 0 Then
                 ' Array indices are 0-based while Excel rows start at 1, so row 0 of the array
                 ' lands in row 2 of the sheet.
                 rowIdx = 0
                 ' The grid is first copied into an array and then written in one assignment,
                 ' which avoids a COM call per cell.
-                ReDim objData(Grid.RowCount, Grid.ColumnCount)
+                ReDim objData(DataRowCount, Grid.ColumnCount)
 
                 '1. Schritt Daten in ein Hilfsarray kopieren
                 For Each row As System.Windows.Forms.DataGridViewRow In Grid.Rows
+                    If row.IsNewRow Then Continue For
                     colIdx = 0
                     For Each col As System.Windows.Forms.DataGridViewColumn In Grid.Columns
                         If col.Visible = True Then
@@ -120,7 +124,7 @@ Friend Class Universal
                 Next
 
                 'In einem Rutsch in die Zellen schreiben
-                ws.Range("A2").Resize(Grid.RowCount, Grid.ColumnCount).Value = objData
+                ws.Range("A2").Resize(DataRowCount, Grid.ColumnCount).Value = objData
 
                 ' A failing AutoFit is ignored so the export still finishes. The same holds
                 ' for the borders below.
@@ -141,7 +145,7 @@ Friend Class Universal
 
                 ' One header row plus the data rows: 10 grid rows and 3 visible columns give
                 ' the border range A1:C11.
-                rowIdx = Grid.Rows.Count + 1
+                rowIdx = DataRowCount + 1
                 If rowIdx < 1 Then rowIdx = 1
                 If colIdx < 1 Then colIdx = 1
 
@@ -194,6 +198,11 @@ Friend Class Universal
         Catch ex As Exception
             ' The wait cursor is restored before the error goes back to the caller.
             Cursor.Current = Cursors.Default
+            ' The Excel instance started here is ended, without asking to save.
+            If app IsNot Nothing Then
+                app.DisplayAlerts = False
+                app.Quit()
+            End If
             ws = Nothing
             wb = Nothing
             app = Nothing

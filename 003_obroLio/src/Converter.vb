@@ -86,12 +86,14 @@ Friend Class Converter
                 _Messenger = New Messenger()
                 Dim MessageFile As String = My.Application.Info.DirectoryPath & "\" & MESSAGEFILENAME
                 If IO.File.Exists(MessageFile) = False Then
+                    _Messenger = Nothing
                     Throw New ApplicationException("Meldungsdatei" & vbCrLf & MessageFile & vbCrLf & " nicht gefunden.")
                 End If
 
                 Try
                     _Messenger.LoadMessageFile(MessageFile)
                 Catch ex As Exception
+                    _Messenger = Nothing
                     Throw New ApplicationException("Unerwarteter Ausnahmefehler beim Laden der Meldungsdatenbank." & vbCrLf & "Details:" & vbCrLf & ex.Message)
                 End Try
             End If

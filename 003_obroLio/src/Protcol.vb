@@ -46,7 +46,7 @@ Friend Class Protcol
     Friend Function WriteErrorLogToConsole() As Integer
         Dim ErrorNo As Integer = 0
         For Each ProtocollRow As DataBase.tabProtocolRow In _Converter.DataBase.tabProtocol
-            If ErrorNo > 1 Then
+            If ErrorNo > 0 Then
                 Console.WriteLine()
                 Console.WriteLine("------------------------------------------------------------------------------------------")
             End If
@@ -90,40 +90,43 @@ Friend Class Protcol
             Dim Connection As SqlConnection = Parent.SQLCommunicator.SQLConnection
             Connection.Open()
 
-            Dim Command As New SqlCommand
-            Command.Connection = Connection
-            For Each SingleProtocol As DataBase.tabProtocolRow In Parent.DataBase.tabProtocol.Rows
-                Command.CommandText = "INSERT INTO tabProtocol( Status, BookingID, ELO_GUID, Text,ID, TransferTimestamp) " & _
-                                        "VALUES(@Status, @BookingID, @ELO_GUID, @Text, @ID, @TransferTimestamp)"
-                ' Cleared on each pass because one command object is reused for every insert.
-                Command.Parameters.Clear()
-                Command.Parameters.AddWithValue("@Status", SingleProtocol.Status)
-                Command.Parameters.AddWithValue("@BookingID", SingleProtocol.SQLTabBookingsID)
-                Command.Parameters.AddWithValue("@ELO_GUID", SingleProtocol.ELO_GUID)
-                Command.Parameters.AddWithValue("@Text", SingleProtocol.Text)
-                Command.Parameters.AddWithValue("@ID", SingleProtocol.ID)
-                Command.Parameters.AddWithValue("@TransferTimestamp", SingleProtocol.TransferTimestamp)
-                Command.ExecuteNonQuery()
-            Next
-
-            ' A non-empty ExportID is stored in the closing row's ELO_GUID column; otherwise that
-            ' column is left out.
-            If ExportID <> "" Then haveError = True
-            If haveError Then
-                If haveError = ExportIDluegen Then
-                    Command.CommandText = "INSERT INTO tabProtocol( ID, Status, ELO_GUID, Text, TransferTimestamp) " & _
-                    "VALUES( 0 ," & CInt(RetVal).ToString & ", @ExportID,  'Bearbeitung beendet','" & Format(_TransferTimestamp, "yyyyMMdd HH:mm:ss") & "')"
+            Try
+                Dim Command As New SqlCommand
+                Command.Connection = Connection
+                For Each SingleProtocol As DataBase.tabProtocolRow In Parent.DataBase.tabProtocol.Rows
+                    Command.CommandText = "INSERT INTO tabProtocol( Status, BookingID, ELO_GUID, Text,ID, TransferTimestamp) " & _
+                                            "VALUES(@Status, @BookingID, @ELO_GUID, @Text, @ID, @TransferTimestamp)"
+                    ' Cleared on each pass because one command object is reused for every insert.
                     Command.Parameters.Clear()
-                    Command.Parameters.AddWithValue("@ExportID", ExportID)
+                    Command.Parameters.AddWithValue("@Status", SingleProtocol.Status)
+                    Command.Parameters.AddWithValue("@BookingID", SingleProtocol.SQLTabBookingsID)
+                    Command.Parameters.AddWithValue("@ELO_GUID", SingleProtocol.ELO_GUID)
+                    Command.Parameters.AddWithValue("@Text", SingleProtocol.Text)
+                    Command.Parameters.AddWithValue("@ID", SingleProtocol.ID)
+                    Command.Parameters.AddWithValue("@TransferTimestamp", SingleProtocol.TransferTimestamp)
+                    Command.ExecuteNonQuery()
+                Next
+
+                ' A non-empty ExportID is stored in the closing row's ELO_GUID column; otherwise that
+                ' column is left out.
+                If ExportID <> "" Then haveError = True
+                If haveError Then
+                    If haveError = ExportIDluegen Then
+                        Command.CommandText = "INSERT INTO tabProtocol( ID, Status, ELO_GUID, Text, TransferTimestamp) " & _
+                        "VALUES( 0 ," & CInt(RetVal).ToString & ", @ExportID,  'Bearbeitung beendet','" & Format(_TransferTimestamp, "yyyyMMdd HH:mm:ss") & "')"
+                        Command.Parameters.Clear()
+                        Command.Parameters.AddWithValue("@ExportID", ExportID)
+                        Command.ExecuteNonQuery()
+                    End If
+                Else
+                    Command.CommandText = "INSERT INTO tabProtocol(ID, Status,  Text, TransferTimestamp) " & _
+                        "VALUES( 0, " & CInt(RetVal).ToString & ",  'Bearbeitung beendet','" & Format(_TransferTimestamp, "yyyyMMdd HH:mm:ss") & "')"
+                    Command.Parameters.Clear()
                     Command.ExecuteNonQuery()
                 End If
-            Else
-                Command.CommandText = "INSERT INTO tabProtocol(ID, Status,  Text, TransferTimestamp) " & _
-                    "VALUES( 0, " & CInt(RetVal).ToString & ",  'Bearbeitung beendet','" & Format(_TransferTimestamp, "yyyyMMdd HH:mm:ss") & "')"
-                Command.Parameters.Clear()
-                Command.ExecuteNonQuery()
-            End If
-            Connection.Close()
+            Finally
+                Connection.Close()
+            End Try
             ' Added only to the in-memory table after the database write, so this call never sends
             ' it to SQL Server.
             Me.AddLogEntry(RetVal, "Bearbeitung beendet. ExportID (soweit vorhanden): " & ExportID)

@@ -60,6 +60,8 @@ Class SQLCommunicator
 
         _SQLUser = Parent.SettingsRow.SQLServerLogin
         _SQLPW = ixnoviaUniversal.Strings.DecryptString(Parent.CSSLayer, Parent.SettingsRow.SQLServerPassword.Trim)
+        ' The stored placeholder "leer" stands for an empty password, as in the settings window.
+        If _SQLPW = "leer" Then _SQLPW = ""
 
         ' MultipleActiveResultSets lets several commands run on the one shared connection without
         ' each reader being closed first.
@@ -67,10 +69,11 @@ Class SQLCommunicator
 
         Try
             ' Only the first call creates the connection object. Later calls reopen that same
-            ' object, which keeps the connection string it was created with.
+            ' object with the connection string built from the current settings.
             If _Connection Is Nothing Then
                 _Connection = New SqlClient.SqlConnection(_ConnectionString)
-
+            Else
+                _Connection.ConnectionString = _ConnectionString
             End If
             ' The connection is opened only to test it and is closed again at once. Callers call
             ' Open themselves, and Open throws if the connection is still open.
@@ -136,176 +139,179 @@ Class SQLCommunicator
         Dim DBConnection As SqlClient.SqlConnection = SQLConnection
         DBConnection.Open()
 
-        Dim DBCommand As New SqlClient.SqlCommand
-        DBCommand.Connection = DBConnection
-        Parent.Protocol.AddLogEntry(ProtocolStatus.StatusOk, "Die SQL-Vebindung zum Abholen der Buchungen wurde aufgebaut")
+        Try
+            Dim DBCommand As New SqlClient.SqlCommand
+            DBCommand.Connection = DBConnection
+            Parent.Protocol.AddLogEntry(ProtocolStatus.StatusOk, "Die SQL-Vebindung zum Abholen der Buchungen wurde aufgebaut")
 
-        With Parent.DataBase.tabBookings
-            ' AcceptChanges after Clear keeps the removed rows of a previous run from remaining as
-            ' pending deletions.
-            .Clear()
-            .AcceptChanges()
-        End With
+            With Parent.DataBase.tabBookings
+                ' AcceptChanges after Clear keeps the removed rows of a previous run from remaining as
+                ' pending deletions.
+                .Clear()
+                .AcceptChanges()
+            End With
 
-        Dim SQLCommand As String = " SELECT * FROM tabBookings WHERE ( BookingTransferredToDatev = 0 AND ExportID = @ExportID);"
+            Dim SQLCommand As String = " SELECT * FROM tabBookings WHERE ( BookingTransferredToDatev = 0 AND ExportID = @ExportID);"
 
-        ' This is the same connection object opened above. Fill leaves an already open connection
-        ' open.
-        Dim fillCommand As New SqlClient.SqlCommand(SQLCommand, Parent.SQLCommunicator.SQLConnection)
-        ' A parameter value of Nothing would be sent as not supplied. An empty string matches only
-        ' rows whose ExportID is empty.
-        fillCommand.Parameters.AddWithValue("@ExportID", If(ExportID, ""))
-        Dim ResOrderTableAdapter1 As New SqlClient.SqlDataAdapter(fillCommand)
+            ' This is the same connection object opened above. Fill leaves an already open connection
+            ' open.
+            Dim fillCommand As New SqlClient.SqlCommand(SQLCommand, Parent.SQLCommunicator.SQLConnection)
+            ' A parameter value of Nothing would be sent as not supplied. An empty string matches only
+            ' rows whose ExportID is empty.
+            fillCommand.Parameters.AddWithValue("@ExportID", If(ExportID, ""))
+            Dim ResOrderTableAdapter1 As New SqlClient.SqlDataAdapter(fillCommand)
 
-        cDataTable = New DataTable
-        ResOrderTableAdapter1.Fill(cDataTable)
-        If cDataTable.Rows.Count = 0 Then
-            Success = False
-            cIsValidRow = False
-            Parent.Protocol.AddLogEntry(ProtocolStatus.StatusError, "Es wurden keine Buchungen zur ExportID: " + ExportID + " aus der SQL-Tabelle abgerufen.")
-        End If
+            cDataTable = New DataTable
+            ResOrderTableAdapter1.Fill(cDataTable)
+            If cDataTable.Rows.Count = 0 Then
+                Success = False
+                cIsValidRow = False
+                Parent.Protocol.AddLogEntry(ProtocolStatus.StatusError, "Es wurden keine Buchungen zur ExportID: " + ExportID + " aus der SQL-Tabelle abgerufen.")
+            End If
 
-        If Success Then
-            For Each Row As DataRow In cDataTable.Rows
-                Dim NewBookingSetRow As DataBase.tabBookingsRow = Parent.DataBase.tabBookings.NewtabBookingsRow
-                ' The value is converted through its text form into an Integer by implicit
-                ' conversion.
-                Dim BookingSetID As Integer = Row("ID").ToString.Trim
+            If Success Then
+                For Each Row As DataRow In cDataTable.Rows
+                    Dim NewBookingSetRow As DataBase.tabBookingsRow = Parent.DataBase.tabBookings.NewtabBookingsRow
+                    ' The value is converted through its text form into an Integer by implicit
+                    ' conversion.
+                    Dim BookingSetID As Integer = Row("ID").ToString.Trim
 
-                Dim Belegfeld1 As String = ""
-                If Not IsDBNull(Row("Belegfeld1")) Then
-                    Belegfeld1 = Row("Belegfeld1").ToString.Trim
-                End If
-
-                Dim Belegdatum As String = ""
-                If Not IsDBNull(Row("Belegdatum")) Then
-                    Belegdatum = Row("Belegdatum").ToString.Trim
-                End If
-
-                ' Belegdatum must be yyyyMMdd text, for example "20170301" becomes 1 March 2017.
-                ' An empty or shorter value makes Substring throw, so a missing date marks the row
-                ' invalid.
-                Dim Belegdatum_Date As Date = Nothing
-                Try
-                    Dim Year As Integer = CType(Belegdatum.Substring(0, 4), Integer)
-                    Dim Month As Integer = CType(Belegdatum.Substring(4, 2), Integer)
-                    Dim Day As Integer = CType(Belegdatum.Substring(6, 2), Integer)
-                    Belegdatum_Date = New Date(Year, Month, Day)
-
-                Catch ex As Exception
-                    cIsValidRow = False
-                    Parent.Protocol.AddLogEntry(BookingSetID, ExportID, ProtocolStatus.StatusError, "Der entsprechende Buchungsdatensatz enthält kein gültiges Rechnungsdatum. Angegeben: " + Belegdatum)
-                End Try
-
-                ' If Umsatz, KreditorNr, Aufwandskonto or BUSchluessel is NULL, the value stays 0.
-                ' These conversions are not inside a Try.
-                Dim Umsatz As Decimal = Nothing
-                If Not IsDBNull(Row("Umsatz")) Then
-                    ' The value goes through the current culture's text form and back, so the
-                    ' format and the parse use the same culture.
-                    Umsatz = CType(Row("Umsatz").ToString.Trim, Decimal)
-                End If
-
-                Dim KreditorNr As Integer = Nothing
-                If Not IsDBNull(Row("KreditorNr")) Then
-                    KreditorNr = CType(Row("KreditorNr").ToString.Trim, Integer)
-
-                End If
-
-                Dim Aufwandskonto As Integer = Nothing
-                If Not IsDBNull(Row("Aufwandskonto")) Then
-                    Aufwandskonto = CType(Row("Aufwandskonto").ToString.Trim, Integer)
-                End If
-
-                Dim cBUSchluessel As Integer = Nothing
-                If Not IsDBNull(Row("BUSchluessel")) Then
-                    cBUSchluessel = CType(Row("BUSchluessel").ToString.Trim, Integer)
-
-                End If
-                ' EUR is the default only for NULL. An empty string in the column stays empty.
-                Dim WKZ As String = "EUR"
-                If Not IsDBNull(Row("WKZ")) Then
-                    WKZ = Row("WKZ").ToString.Trim
-                End If
-
-                Dim Buchungstext As String = ""
-                If Not IsDBNull(Row("Buchungstext")) Then
-                    Buchungstext = Row("Buchungstext").ToString.Trim
-                End If
-
-                Dim cExportID As String = ""
-                If Not IsDBNull(Row("ExportID")) Then
-                    cExportID = Row("ExportID").ToString.Trim
-                End If
-
-                'DepartmentID
-                Dim cDepartmentID As String = ""
-                If Not IsDBNull(Row("Kostenstelle")) Then 'Einlesen als Kostenstelle
-                    cDepartmentID = Row("Kostenstelle").ToString.Trim
-                End If
-
-                Dim cUStIDNr As String = ""
-                If Not IsDBNull(Row("UStIDNr")) Then
-                    cUStIDNr = Row("UStIDNr").ToString.Trim
-                End If
-
-                Dim cbKennzeichen As Integer = 0
-                If Not IsDBNull(Row("bKennzeichen")) Then
-                    cbKennzeichen = CType(Row("bKennzeichen").ToString.Trim, Integer)
-                End If
-
-                Dim cLeistungsdatum As String = ""
-                Dim cLeistungsdatum_Date As Date = Nothing
-                If Not IsDBNull(Row("Leistungsdatum")) Then
-                    cLeistungsdatum = Row("Leistungsdatum").ToString.Trim
-                End If
-                ' Unlike Belegdatum, an empty Leistungsdatum is allowed and keeps the default
-                ' Date. Only a non-empty, malformed value marks the row invalid.
-                Try
-                    If Not cLeistungsdatum = "" Then
-                        Dim Year As Integer = CType(cLeistungsdatum.Substring(0, 4), Integer)
-                        Dim Month As Integer = CType(cLeistungsdatum.Substring(4, 2), Integer)
-                        Dim Day As Integer = CType(cLeistungsdatum.Substring(6, 2), Integer)
-                        cLeistungsdatum_Date = New Date(Year, Month, Day)
+                    Dim Belegfeld1 As String = ""
+                    If Not IsDBNull(Row("Belegfeld1")) Then
+                        Belegfeld1 = Row("Belegfeld1").ToString.Trim
                     End If
-                Catch ex As Exception
-                    cIsValidRow = False
-                    Parent.Protocol.AddLogEntry(BookingSetID, ExportID, ProtocolStatus.StatusError, "Der entsprechende Buchungsdatensatz enthält kein gültiges Leistungsdatum. Angegeben: " + cLeistungsdatum)
-                End Try
 
-                Dim cBelegLink As String = ""
-                If Not IsDBNull(Row("BelegLink")) Then
-                    cBelegLink = Row("BelegLink").ToString.Trim
-                End If
+                    Dim Belegdatum As String = ""
+                    If Not IsDBNull(Row("Belegdatum")) Then
+                        Belegdatum = Row("Belegdatum").ToString.Trim
+                    End If
 
-                NewBookingSetRow.ID = BookingSetID
-                NewBookingSetRow.Belegfeld1 = Belegfeld1
-                NewBookingSetRow.Belegdatum = Belegdatum_Date
-                NewBookingSetRow.Umsatz = Umsatz
-                ' A NULL BUSchluessel is stored as "0".
-                NewBookingSetRow.BUSchluessel = cBUSchluessel.ToString
-                NewBookingSetRow.KreditorNR = KreditorNr
-                NewBookingSetRow.Aufwandskonto = Aufwandskonto
-                NewBookingSetRow.WKZ = WKZ
-                NewBookingSetRow.Buchungstext = Buchungstext
-                NewBookingSetRow.bKennzeichen = cbKennzeichen
-                ' The currency conversion fields start zeroed and empty. Nothing in this class
-                ' fills them.
-                NewBookingSetRow.ExchangedEURAmount = 0D
-                NewBookingSetRow.ForeignCurrencyCode = ""
-                NewBookingSetRow.CurrencyExchangeRate = 0D
-                NewBookingSetRow.ExportID = cExportID
-                NewBookingSetRow.Kostenstelle = cDepartmentID
-                NewBookingSetRow.BookingTransferredToDatev = False
-                NewBookingSetRow.UStIDNr = cUStIDNr
-                NewBookingSetRow.Leistungsdatum = cLeistungsdatum_Date
-                NewBookingSetRow.BelegLink = cBelegLink
-                Parent.DataBase.tabBookings.AddtabBookingsRow(NewBookingSetRow)
-                ' AcceptChanges marks the row as unchanged, not as a pending insert.
-                NewBookingSetRow.AcceptChanges()
-            Next
-        End If
-        DBConnection.Close()
+                    ' Belegdatum must be yyyyMMdd text, for example "20170301" becomes 1 March 2017.
+                    ' An empty or shorter value makes Substring throw, so a missing date marks the row
+                    ' invalid.
+                    Dim Belegdatum_Date As Date = Nothing
+                    Try
+                        Dim Year As Integer = CType(Belegdatum.Substring(0, 4), Integer)
+                        Dim Month As Integer = CType(Belegdatum.Substring(4, 2), Integer)
+                        Dim Day As Integer = CType(Belegdatum.Substring(6, 2), Integer)
+                        Belegdatum_Date = New Date(Year, Month, Day)
+
+                    Catch ex As Exception
+                        cIsValidRow = False
+                        Parent.Protocol.AddLogEntry(BookingSetID, ExportID, ProtocolStatus.StatusError, "Der entsprechende Buchungsdatensatz enthält kein gültiges Rechnungsdatum. Angegeben: " + Belegdatum)
+                    End Try
+
+                    ' If Umsatz, KreditorNr, Aufwandskonto or BUSchluessel is NULL, the value stays 0.
+                    ' These conversions are not caught here; the connection is closed below.
+                    Dim Umsatz As Decimal = Nothing
+                    If Not IsDBNull(Row("Umsatz")) Then
+                        ' The value goes through the current culture's text form and back, so the
+                        ' format and the parse use the same culture.
+                        Umsatz = CType(Row("Umsatz").ToString.Trim, Decimal)
+                    End If
+
+                    Dim KreditorNr As Integer = Nothing
+                    If Not IsDBNull(Row("KreditorNr")) Then
+                        KreditorNr = CType(Row("KreditorNr").ToString.Trim, Integer)
+
+                    End If
+
+                    Dim Aufwandskonto As Integer = Nothing
+                    If Not IsDBNull(Row("Aufwandskonto")) Then
+                        Aufwandskonto = CType(Row("Aufwandskonto").ToString.Trim, Integer)
+                    End If
+
+                    Dim cBUSchluessel As Integer = Nothing
+                    If Not IsDBNull(Row("BUSchluessel")) Then
+                        cBUSchluessel = CType(Row("BUSchluessel").ToString.Trim, Integer)
+
+                    End If
+                    ' EUR is the default only for NULL. An empty string in the column stays empty.
+                    Dim WKZ As String = "EUR"
+                    If Not IsDBNull(Row("WKZ")) Then
+                        WKZ = Row("WKZ").ToString.Trim
+                    End If
+
+                    Dim Buchungstext As String = ""
+                    If Not IsDBNull(Row("Buchungstext")) Then
+                        Buchungstext = Row("Buchungstext").ToString.Trim
+                    End If
+
+                    Dim cExportID As String = ""
+                    If Not IsDBNull(Row("ExportID")) Then
+                        cExportID = Row("ExportID").ToString.Trim
+                    End If
+
+                    'DepartmentID
+                    Dim cDepartmentID As String = ""
+                    If Not IsDBNull(Row("Kostenstelle")) Then 'Einlesen als Kostenstelle
+                        cDepartmentID = Row("Kostenstelle").ToString.Trim
+                    End If
+
+                    Dim cUStIDNr As String = ""
+                    If Not IsDBNull(Row("UStIDNr")) Then
+                        cUStIDNr = Row("UStIDNr").ToString.Trim
+                    End If
+
+                    Dim cbKennzeichen As Integer = 0
+                    If Not IsDBNull(Row("bKennzeichen")) Then
+                        cbKennzeichen = CType(Row("bKennzeichen").ToString.Trim, Integer)
+                    End If
+
+                    Dim cLeistungsdatum As String = ""
+                    Dim cLeistungsdatum_Date As Date = Nothing
+                    If Not IsDBNull(Row("Leistungsdatum")) Then
+                        cLeistungsdatum = Row("Leistungsdatum").ToString.Trim
+                    End If
+                    ' Unlike Belegdatum, an empty Leistungsdatum is allowed and keeps the default
+                    ' Date. Only a non-empty, malformed value marks the row invalid.
+                    Try
+                        If Not cLeistungsdatum = "" Then
+                            Dim Year As Integer = CType(cLeistungsdatum.Substring(0, 4), Integer)
+                            Dim Month As Integer = CType(cLeistungsdatum.Substring(4, 2), Integer)
+                            Dim Day As Integer = CType(cLeistungsdatum.Substring(6, 2), Integer)
+                            cLeistungsdatum_Date = New Date(Year, Month, Day)
+                        End If
+                    Catch ex As Exception
+                        cIsValidRow = False
+                        Parent.Protocol.AddLogEntry(BookingSetID, ExportID, ProtocolStatus.StatusError, "Der entsprechende Buchungsdatensatz enthält kein gültiges Leistungsdatum. Angegeben: " + cLeistungsdatum)
+                    End Try
+
+                    Dim cBelegLink As String = ""
+                    If Not IsDBNull(Row("BelegLink")) Then
+                        cBelegLink = Row("BelegLink").ToString.Trim
+                    End If
+
+                    NewBookingSetRow.ID = BookingSetID
+                    NewBookingSetRow.Belegfeld1 = Belegfeld1
+                    NewBookingSetRow.Belegdatum = Belegdatum_Date
+                    NewBookingSetRow.Umsatz = Umsatz
+                    ' A NULL BUSchluessel is stored as "0".
+                    NewBookingSetRow.BUSchluessel = cBUSchluessel.ToString
+                    NewBookingSetRow.KreditorNR = KreditorNr
+                    NewBookingSetRow.Aufwandskonto = Aufwandskonto
+                    NewBookingSetRow.WKZ = WKZ
+                    NewBookingSetRow.Buchungstext = Buchungstext
+                    NewBookingSetRow.bKennzeichen = cbKennzeichen
+                    ' The currency conversion fields start zeroed and empty. Nothing in this class
+                    ' fills them.
+                    NewBookingSetRow.ExchangedEURAmount = 0D
+                    NewBookingSetRow.ForeignCurrencyCode = ""
+                    NewBookingSetRow.CurrencyExchangeRate = 0D
+                    NewBookingSetRow.ExportID = cExportID
+                    NewBookingSetRow.Kostenstelle = cDepartmentID
+                    NewBookingSetRow.BookingTransferredToDatev = False
+                    NewBookingSetRow.UStIDNr = cUStIDNr
+                    NewBookingSetRow.Leistungsdatum = cLeistungsdatum_Date
+                    NewBookingSetRow.BelegLink = cBelegLink
+                    Parent.DataBase.tabBookings.AddtabBookingsRow(NewBookingSetRow)
+                    ' AcceptChanges marks the row as unchanged, not as a pending insert.
+                    NewBookingSetRow.AcceptChanges()
+                Next
+            End If
+        Finally
+            DBConnection.Close()
+        End Try
         Return cIsValidRow
     End Function
 
@@ -533,6 +539,9 @@ Class SQLCommunicator
             Parent.Protocol.AddLogEntry(ProtocolStatus.StatusOk, " Der Inhalt der SQL-Tabellen tabCreditors,  tabImpersonalAccounts wurde gelöscht.")
         Catch ex As Exception
             Success = False
+            If Not SQLConnection Is Nothing Then
+                SQLConnection.Close()
+            End If
             Dim MessageText As String = ex.Message.Replace("'", "")
             Parent.Protocol.AddLogEntry(ProtocolStatus.StatusError, "Löschen der SQL-GET-Tabellen fehlgeschlagen. Details: " + MessageText + vbCrLf + ex.StackTrace)
 
@@ -543,7 +552,7 @@ Class SQLCommunicator
 
     ''' <summary>
     ''' Inserts two fixed rows with BookingTransferredToDatev = 0. Returns True only if both inserts
-    ''' succeed. Any exception is swallowed and gives False.
+    ''' succeed. Any exception is logged and gives False.
     ''' </summary>
     Friend Function Insert5BookingsInTabBookings() As Boolean
         Dim Success As Boolean = False
@@ -572,7 +581,10 @@ Class SQLCommunicator
             DBConnection.Close()
 
         Catch ex As Exception
-
+            If Not SQLConnection Is Nothing Then
+                SQLConnection.Close()
+            End If
+            Parent.Protocol.AddLogEntry(ProtocolStatus.StatusError, "Einfügen der Test-Buchungen fehlgeschlagen. Details: " + ex.Message.Replace("'", ""))
         End Try
         Return Success
     End Function

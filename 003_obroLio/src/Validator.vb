@@ -150,6 +150,8 @@ Friend Class Validator
                 Result = False
                 Parent.Protocol.AddLogEntry(ProtocolStatus.StatusError, "Die Verbindung zum SQL-Server hat nicht funktioniert. Bitte prüfen Sie die Richtigkeit Ihrer SQL-Angaben.")
             End Try
+        Else
+            Result = False
         End If
 
         If Parent.SettingsRow.ExportPath.Trim = "" Then
@@ -283,9 +285,6 @@ Friend Class Validator
                     Catch ex As Exception
                         ArchivalYear = True
                         Parent.Protocol.AddLogEntry(BookingRow.ID, BookingRow.ExportID, ProtocolStatus.StatusError, "Der Wechselkurs konnte nicht abgerufen werden." & vbCrLf & ex.Message & vbCrLf & ex.StackTrace)
-                        ' Continue For skips the remaining rules for this booking, so the messages
-                        ' already collected in ErrorMessage are not logged.
-                        Continue For
                     End Try
 
 

@@ -11,6 +11,19 @@ Public Class Application
 
     Public Shared ReadOnly Property OutputFile As String = Path.Combine(Path.GetTempPath(), "Excel.Application.txt")
 
+    ' Every instance that was started and has not quit.
+    Public Shared ReadOnly Property Running As New List(Of Application)
+
+    Public Property DisplayAlerts As Boolean = True
+
+    Public Sub New()
+        Running.Add(Me)
+    End Sub
+
+    Public Sub Quit()
+        Running.Remove(Me)
+    End Sub
+
     Public Property Visible As Boolean
         Get
             Return False
