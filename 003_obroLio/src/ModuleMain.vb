@@ -2,14 +2,14 @@ Module ModuleMain
 
     <STAThread>
     Function Main() As Integer
-        Dim updateErrorLogPath As String = ""
+        Dim exportID As String = ""
         Dim returnValue As Integer = 0
         Dim fiscalYear As Date = Nothing
-        Dim configFile As String = ""
+        Dim dataFolder As String = ""
 
-        ' Command() hands over the whole argument string unparsed, and it serves as the
-        ' transaction identifier passed to TransferData.
-        Dim transactionIdentifier As String = Command()
+        ' Command() hands over the whole argument string unparsed; TransferData looks in it for
+        ' the mode.
+        Dim commandLine As String = Command()
         Dim args As IReadOnlyCollection(Of String) = My.Application.CommandLineArgs
         Dim argsOk As Boolean = True
         Dim mode As String = If(args(0), "")
@@ -23,53 +23,53 @@ Module ModuleMain
             ' Only the year is used, as 1 January, e.g. 2023 becomes 1 Jan 2023; a non-numeric or
             ' out-of-range year lands in the Catch.
             fiscalYear = New Date(year, 1, 1)
-            configFile = args(2)
+            dataFolder = args(2)
 
             If mode.ToLower.Trim = "set" Then
-                ' SET mode reads the fifth argument (index 4) as the error-log path; fewer
+                ' SET mode reads the fifth argument (index 4, after -EID) as the ExportID; fewer
                 ' arguments throw here and mark the parameters invalid.
-                updateErrorLogPath = args(4)
+                exportID = args(4)
             End If
         Catch ex As Exception
             argsOk = False
         End Try
 
         If argsOk Then
-            Dim fimportier As New Converter(fiscalYear)
+            Dim dataConverter As New Converter(fiscalYear)
 
             Try
-                fimportier.Init(configFile)
+                dataConverter.Init(dataFolder)
 
-                If fimportier.CheckLicence Then
+                If dataConverter.CheckLicence Then
                     ' A failed licence check leaves returnValue at 0, so the exit code only
                     ' reports a transfer result when the licence passes.
-                    returnValue = fimportier.TransferData(transactionIdentifier, CInt(args(1)), updateErrorLogPath)
+                    returnValue = dataConverter.TransferData(commandLine, CInt(args(1)), exportID)
                 End If
 
             Catch ex As Exception
                 returnValue = -1
-                If fimportier.SQLCommunicator.SQLConnection IsNot Nothing Then fimportier.SQLCommunicator.SQLConnection.Close()
-                fimportier.Protocol.AddLogEntry(ProtocolStatus.StatusError, "Der Konverter konnte nicht geladen werden." & vbNewLine _
-                                                + "Bitte verständigen Sie die ixnovia-Kundenbetreuung." & vbNewLine & vbNewLine _
-                                                + "Details:" & vbNewLine _
-                                                + ex.Message & vbNewLine _
-                                                + ex.StackTrace)
+                If dataConverter.SQLCommunicator.SQLConnection IsNot Nothing Then dataConverter.SQLCommunicator.SQLConnection.Close()
+                dataConverter.Protocol.AddLogEntry(ProtocolStatus.StatusError, "Der Konverter konnte nicht geladen werden." & vbNewLine _
+                                                   + "Bitte verständigen Sie die ixnovia-Kundenbetreuung." & vbNewLine & vbNewLine _
+                                                   + "Details:" & vbNewLine _
+                                                   + ex.Message & vbNewLine _
+                                                   + ex.StackTrace)
             End Try
 
             Try
                 ' This runs even after a failed load, so the error entry just added reaches SQL
                 ' Server when the connection is available.
-                If fimportier.SQLCommunicator.IsSQLAvailable Then fimportier.Protocol.WriteErrorLogToSqlServer(updateErrorLogPath)
+                If dataConverter.SQLCommunicator.IsSQLAvailable Then dataConverter.Protocol.WriteErrorLogToSqlServer(exportID)
             Catch ex As Exception
                 returnValue = -1
-                fimportier.Protocol.AddLogEntry(ProtocolStatus.StatusError, "Bei der Rückübertragung des Protokolls an den SQL-Server ist ein unerwarteter Fehler aufgetreten:" & vbNewLine _
-                                                + ex.Message.Replace("'", "") & vbNewLine _
-                                                + "Bitte verständigen Sie die ixnovia-Kundenbetreuung.")
+                dataConverter.Protocol.AddLogEntry(ProtocolStatus.StatusError, "Bei der Rückübertragung des Protokolls an den SQL-Server ist ein unerwarteter Fehler aufgetreten:" & vbNewLine _
+                                                   + ex.Message.Replace("'", "") & vbNewLine _
+                                                   + "Bitte verständigen Sie die ixnovia-Kundenbetreuung.")
             End Try
 
-            If fimportier IsNot Nothing Then
-                fimportier.Protocol.WriteErrorLogToConsole()
-                fimportier.Dispose()
+            If dataConverter IsNot Nothing Then
+                dataConverter.Protocol.WriteErrorLogToConsole()
+                dataConverter.Dispose()
             End If
         Else
             returnValue = -1

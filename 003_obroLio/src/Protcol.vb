@@ -44,9 +44,9 @@ Friend Class Protcol
     ''' and error get a blank type column.
     ''' </summary>
     Friend Function WriteErrorLogToConsole() As Integer
-        Dim ErrorNo As Integer = 0
+        Dim PrintedEntries As Integer = 0
         For Each ProtocollRow As DataBase.tabProtocolRow In _Converter.DataBase.tabProtocol
-            If ErrorNo > 0 Then
+            If PrintedEntries > 0 Then
                 Console.WriteLine()
                 Console.WriteLine("------------------------------------------------------------------------------------------")
             End If
@@ -67,14 +67,12 @@ Friend Class Protcol
             Console.WriteLine(LevelText & ELO_GUID & ProtocollRow.SQLTabBookingsID.ToString)
 
             Console.WriteLine(ProtocollRow.Text)
-            ErrorNo += 1
+            PrintedEntries += 1
         Next
-        Return ErrorNo
+        Return PrintedEntries
     End Function
 
     Friend Function WriteErrorLogToSqlServer(ByVal ExportID As String) As ProtocolStatus
-        Dim ExportIDluegen As Boolean = True
-        Dim haveError As Boolean = False
         Dim RetVal As ProtocolStatus = ProtocolStatus.StatusOk
 
         ' With no entries nothing is written, not even the closing row, and StatusOk is returned.
@@ -109,15 +107,12 @@ Friend Class Protcol
 
                 ' A non-empty ExportID is stored in the closing row's ELO_GUID column; otherwise that
                 ' column is left out.
-                If ExportID <> "" Then haveError = True
-                If haveError Then
-                    If haveError = ExportIDluegen Then
-                        Command.CommandText = "INSERT INTO tabProtocol( ID, Status, ELO_GUID, Text, TransferTimestamp) " & _
-                        "VALUES( 0 ," & CInt(RetVal).ToString & ", @ExportID,  'Bearbeitung beendet','" & Format(_TransferTimestamp, "yyyyMMdd HH:mm:ss") & "')"
-                        Command.Parameters.Clear()
-                        Command.Parameters.AddWithValue("@ExportID", ExportID)
-                        Command.ExecuteNonQuery()
-                    End If
+                If ExportID <> "" Then
+                    Command.CommandText = "INSERT INTO tabProtocol( ID, Status, ELO_GUID, Text, TransferTimestamp) " & _
+                    "VALUES( 0 ," & CInt(RetVal).ToString & ", @ExportID,  'Bearbeitung beendet','" & Format(_TransferTimestamp, "yyyyMMdd HH:mm:ss") & "')"
+                    Command.Parameters.Clear()
+                    Command.Parameters.AddWithValue("@ExportID", ExportID)
+                    Command.ExecuteNonQuery()
                 Else
                     Command.CommandText = "INSERT INTO tabProtocol(ID, Status,  Text, TransferTimestamp) " & _
                         "VALUES( 0, " & CInt(RetVal).ToString & ",  'Bearbeitung beendet','" & Format(_TransferTimestamp, "yyyyMMdd HH:mm:ss") & "')"

@@ -153,16 +153,15 @@ Class SQLCommunicator
 
             Dim SQLCommand As String = " SELECT * FROM tabBookings WHERE ( BookingTransferredToDatev = 0 AND ExportID = @ExportID);"
 
-            ' This is the same connection object opened above. Fill leaves an already open connection
-            ' open.
-            Dim fillCommand As New SqlClient.SqlCommand(SQLCommand, Parent.SQLCommunicator.SQLConnection)
+            ' Fill leaves the connection opened above open.
+            Dim fillCommand As New SqlClient.SqlCommand(SQLCommand, DBConnection)
             ' A parameter value of Nothing would be sent as not supplied. An empty string matches only
             ' rows whose ExportID is empty.
             fillCommand.Parameters.AddWithValue("@ExportID", If(ExportID, ""))
-            Dim ResOrderTableAdapter1 As New SqlClient.SqlDataAdapter(fillCommand)
+            Dim BookingsAdapter As New SqlClient.SqlDataAdapter(fillCommand)
 
             cDataTable = New DataTable
-            ResOrderTableAdapter1.Fill(cDataTable)
+            BookingsAdapter.Fill(cDataTable)
             If cDataTable.Rows.Count = 0 Then
                 Success = False
                 cIsValidRow = False
@@ -335,7 +334,7 @@ Class SQLCommunicator
         Dim Anzahl As Integer = 0
         If Success Then
             Anzahl = WriteCreditorsToSQL()
-            Parent.Protocol.AddLogEntry(ProtocolStatus.StatusOk, " Es wurden " + Anzahl.ToString.ToString + " Kreditoren In die Tabelle tabCreditors geschrieben")
+            Parent.Protocol.AddLogEntry(ProtocolStatus.StatusOk, " Es wurden " + Anzahl.ToString + " Kreditoren In die Tabelle tabCreditors geschrieben")
 
         End If
 
@@ -351,7 +350,7 @@ Class SQLCommunicator
     ''' returns 0.
     ''' </summary>
     Private Function WriteCreditorsToSQL() As Integer
-        Dim NumberOfItemsToGo As Integer = 0
+        Dim NumberOfItems As Integer = 0
         Try
             If Parent.DataBase.tabCreditors.Count > 0 Then
                 Dim DBConnection As SqlClient.SqlConnection = SQLConnection
@@ -377,7 +376,7 @@ Class SQLCommunicator
                     DBCommand.ExecuteNonQuery()
                     ' The count is raised after the insert. On failure it is the number already
                     ' written, which is one less than the failing position.
-                    NumberOfItemsToGo += 1
+                    NumberOfItems += 1
 
                 Next
 
@@ -392,10 +391,10 @@ Class SQLCommunicator
             End If
 
             Dim MessageText As String = ex.Message.Replace("'", "")
-            Parent.Protocol.AddLogEntry(ProtocolStatus.StatusError, " Übertragen der Kreditoren in die Datenbank ist beim " + NumberOfItemsToGo.ToString + " .-ten Kreditor mit folgendem Fehler gescheitert: " + MessageText)
+            Parent.Protocol.AddLogEntry(ProtocolStatus.StatusError, " Übertragen der Kreditoren in die Datenbank ist beim " + NumberOfItems.ToString + " .-ten Kreditor mit folgendem Fehler gescheitert: " + MessageText)
         End Try
 
-        Return NumberOfItemsToGo
+        Return NumberOfItems
 
     End Function
 
@@ -403,7 +402,7 @@ Class SQLCommunicator
     ''' Only accounts with TransferToDatev set are written and counted.
     ''' </summary>
     Private Function WriteImpersonalAccountsToSQL() As Integer
-        Dim NumberOfItemsToGo As Integer = 0
+        Dim NumberOfItems As Integer = 0
         Try
             If Parent.DataBase.tabImpersonalAccounts.Count > 0 Then
                 Dim DBConnection As SqlClient.SqlConnection = SQLConnection
@@ -416,7 +415,7 @@ Class SQLCommunicator
                     If Row.TransferToDatev Then
                         ' The count is raised before the insert. On failure, the logged number is
                         ' the failing row's position and the returned count includes that row.
-                        NumberOfItemsToGo += 1
+                        NumberOfItems += 1
                         DBCommand.CommandText = "INSERT INTO Aufwandskonten(KontoNr, Beschreibung) VALUES(@KontoNr, @Beschreibung)"
                         DBCommand.Parameters.Clear()
                         DBCommand.Parameters.AddWithValue("@KontoNr", Row.KontoNr)
@@ -434,10 +433,10 @@ Class SQLCommunicator
             End If
 
             Dim MessageText As String = ex.Message.Replace("'", "")
-            Parent.Protocol.AddLogEntry(ProtocolStatus.StatusError, " Übertragen der Sachkonten in die Datenbank ist beim " + NumberOfItemsToGo.ToString + " .-ten Sachkonto mit folgendem Fehler gescheitert: " + MessageText)
+            Parent.Protocol.AddLogEntry(ProtocolStatus.StatusError, " Übertragen der Sachkonten in die Datenbank ist beim " + NumberOfItems.ToString + " .-ten Sachkonto mit folgendem Fehler gescheitert: " + MessageText)
         End Try
 
-        Return NumberOfItemsToGo
+        Return NumberOfItems
     End Function
 
     ''' <summary>
@@ -445,7 +444,7 @@ Class SQLCommunicator
     ''' </summary>
     Private Function WriteCurrenciesToSQL() As Boolean
         Dim Success As Boolean = True
-        Dim NumberOfItemsToGo As Integer = 0
+        Dim NumberOfItems As Integer = 0
         Try
             If Parent.DataBase.tabCurrencies.Count > 0 Then
                 Dim DBConnection As SqlClient.SqlConnection = SQLConnection
@@ -455,7 +454,7 @@ Class SQLCommunicator
                 DBCommand.Connection = DBConnection
 
                 For Each Row As DataBase.tabCurrenciesRow In Parent.DataBase.tabCurrencies
-                    NumberOfItemsToGo += 1
+                    NumberOfItems += 1
                     DBCommand.CommandText = "INSERT INTO tabCurrencies(WKZ, Waehrungsbezeichnung) VALUES( @WKZ, @Waehrungsbezeichnung)"
                     DBCommand.Parameters.Clear()
                     DBCommand.Parameters.AddWithValue("@WKZ", Row.WKZ)
@@ -475,7 +474,7 @@ Class SQLCommunicator
 
             Dim MessageText As String = ex.Message.Replace("'", "")
 
-            Parent.Protocol.AddLogEntry(ProtocolStatus.StatusError, " Übertragen der Währungskennzeichen in die Datenbank ist bei der " + NumberOfItemsToGo.ToString + " .-ten Währung mit folgendem Fehler gescheitert: " + MessageText)
+            Parent.Protocol.AddLogEntry(ProtocolStatus.StatusError, " Übertragen der Währungskennzeichen in die Datenbank ist bei der " + NumberOfItems.ToString + " .-ten Währung mit folgendem Fehler gescheitert: " + MessageText)
 
         End Try
         Return Success
@@ -554,7 +553,7 @@ Class SQLCommunicator
     ''' Inserts two fixed rows with BookingTransferredToDatev = 0. Returns True only if both inserts
     ''' succeed. Any exception is logged and gives False.
     ''' </summary>
-    Friend Function Insert5BookingsInTabBookings() As Boolean
+    Friend Function InsertTestBookingsInTabBookings() As Boolean
         Dim Success As Boolean = False
         Try
             Dim DBConnection As SqlClient.SqlConnection = SQLConnection

@@ -179,7 +179,7 @@ Friend Class Validator
         'bei regelwidrigen Buchungen Fehlermeldung ausgeben
         Dim BookingsYear As Integer = 0
         Dim ExchangeRates As Dictionary(Of String, ExchangeRates) = Nothing
-        Dim ArchivalYear As Boolean = False
+        Dim FaultyBookingFound As Boolean = False
 
         Dim ImpersonalAccountsLength = Parent.SettingsRow.ImpersonalAccountsLength
         Dim MaxImpersonalAccountsNumber As Integer = CInt(Math.Pow(10, ImpersonalAccountsLength + 1) - 1)
@@ -209,7 +209,7 @@ Friend Class Validator
                 If BookingsYear = 0 Then
                     BookingsYear = ThisBookingYear
                 Else
-                    ArchivalYear = True
+                    FaultyBookingFound = True
                     Parent.Protocol.AddLogEntry(ProtocolStatus.StatusError, "Die Tabelle tabBookings enthält Buchungen aus verschiedenen Wirtschaftsjahren")
                     Continue For
                 End If
@@ -283,7 +283,7 @@ Friend Class Validator
                         BookingRow.AcceptChanges()
 
                     Catch ex As Exception
-                        ArchivalYear = True
+                        FaultyBookingFound = True
                         Parent.Protocol.AddLogEntry(BookingRow.ID, BookingRow.ExportID, ProtocolStatus.StatusError, "Der Wechselkurs konnte nicht abgerufen werden." & vbCrLf & ex.Message & vbCrLf & ex.StackTrace)
                     End Try
 
@@ -322,13 +322,13 @@ Friend Class Validator
             ' Exactly one log entry is written per faulty booking, holding every violation found
             ' for it.
             If FoundError = True Then
-                ArchivalYear = True
+                FaultyBookingFound = True
                 Parent.Protocol.AddLogEntry(BookingRow.ID, BookingRow.ExportID, ProtocolStatus.StatusError, ErrorMessage)
             End If
 
         Next
 
-        Return ArchivalYear
+        Return FaultyBookingFound
 
     End Function
 
