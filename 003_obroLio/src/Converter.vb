@@ -149,8 +149,7 @@ Friend Class Converter
                 ' Credentials are set when either the user name or the password is non-blank, and
                 ' the untrimmed values are passed on.
                 If SettingsRow.ProxyUserName.Trim.Length > 0 Or SettingsRow.ProxyPassword.Trim.Length > 0 Then
-                    Dim credentials As NetworkCredential = New NetworkCredential(SettingsRow.ProxyUserName, SettingsRow.ProxyPassword)
-                    _Proxy.Credentials = credentials
+                    _Proxy.Credentials = New NetworkCredential(SettingsRow.ProxyUserName, SettingsRow.ProxyPassword)
                 End If
             End If
 
@@ -226,8 +225,8 @@ Friend Class Converter
     ''' </summary>
     Friend Function TransferData(ByVal CommandLine As String, ByVal ParamYear As Integer, ByVal ExportID As String) As Integer
         Dim NoError As Boolean = True
-        Dim _Parameter As String
-        Dim _ErrorCode As Integer = 0
+        Dim Mode As String
+        Dim ErrorCode As Integer = 0
 
         Me.Protocol.ClearLog()
         NoError = Me.Validator.ValidateSettings(ParamYear)
@@ -238,15 +237,15 @@ Friend Class Converter
             _DatevCommunicator = New DatevCommunicator(Me, SettingsRow.MandantenNr, SettingsRow.DatevBeraterNr, New DateTime(ParamYear, 1, 1))
         End If
         If NoError Then
-            _Parameter = ""
+            Mode = ""
             ' The mode is matched as a case-insensitive substring and "set" is tested first, so a
             ' command line containing both words runs the export.
             If CommandLine.ToLower.Contains("set") Then
-                _Parameter = "set"
+                Mode = "set"
             ElseIf CommandLine.ToLower.Contains("get") Then
-                _Parameter = "get"
+                Mode = "get"
             End If
-            Select Case _Parameter
+            Select Case Mode
                 Case "get" ' Importdaten aus Datev abholen und in die Firmenbuchhaltungssoftware legen
 
                     NoError = Me.Validator.ValidateKrExportSettings()
@@ -254,7 +253,7 @@ Friend Class Converter
                         ' A failed fetch returns -1 while NoError stays True, so the final check
                         ' does not turn it into 1.
                         If GetData() = False Then
-                            _ErrorCode = -1
+                            ErrorCode = -1
                         End If
                     End If
                 Case "set" ' Buchungsdaten in Datev exportieren
@@ -265,18 +264,18 @@ Friend Class Converter
                         ImportFileResult = SetData(ExportID)
                         Select Case ImportFileResult
                             Case DatevCommunicator.ValidateAutoExportResult.AllStacksImported
-                                _ErrorCode = 0
+                                ErrorCode = 0
                             Case DatevCommunicator.ValidateAutoExportResult.StacksExistInDatev
-                                _ErrorCode = 1
+                                ErrorCode = 1
                             Case Else
-                                _ErrorCode = 2
+                                ErrorCode = 2
                         End Select
                     Else
-                        _ErrorCode = -1
+                        ErrorCode = -1
                     End If
                     ' The set branch returns here, so a failed export never reaches the NoError
                     ' check below.
-                    Return _ErrorCode
+                    Return ErrorCode
                 Case Else
                     NoError = False
                     Me.Protocol.AddLogEntry(ProtocolStatus.StatusError, "Sie haben weder 'GET' noch 'SET' in der Kommando-Zeile eingegeben. Bitte entscheiden Sie sich für eine Verarbeitungsmethode ! ")
@@ -285,9 +284,9 @@ Friend Class Converter
         ' Settings that fail validation, get-settings that fail validation and a missing mode all
         ' end with code 1.
         If NoError = False Then
-            _ErrorCode = 1
+            ErrorCode = 1
         End If
-        Return _ErrorCode
+        Return ErrorCode
     End Function
 
     Private Function GetData() As Boolean
@@ -319,42 +318,42 @@ Friend Class Converter
     End Function
 
     Private Function SetData(ByVal ExportID As String) As DatevCommunicator.ValidateAutoExportResult
-        Dim _NoError As Boolean = True
-        Dim _DatevImportResult As DatevCommunicator.ValidateAutoExportResult = DatevCommunicator.ValidateAutoExportResult.None
+        Dim NoError As Boolean = True
+        Dim DatevImportResult As DatevCommunicator.ValidateAutoExportResult = DatevCommunicator.ValidateAutoExportResult.None
 
         Try
-            If _NoError Then
-                _NoError = Me.SQLCommunicator.GetAllBookings(ExportID)
+            If NoError Then
+                NoError = Me.SQLCommunicator.GetAllBookings(ExportID)
             End If
 
             ' Prüfen auf formale Buchungsfehler
-            If _NoError AndAlso Me.Validator.ValidateBookings() Then
-                _NoError = False
+            If NoError AndAlso Me.Validator.ValidateBookings() Then
+                NoError = False
                 Me.Protocol.AddLogEntry(ProtocolStatus.StatusError, "Wegen fehlerhafter Buchungssätze wurden keine Buchungen übertragen. Bitte überprüfen Sie das Fehlerprotokoll.")
             End If
 
-            If _NoError Then
+            If NoError Then
                 ' FilesMissing and TotalFailure stop the run; any other result, including
                 ' StacksExistInDatev, still goes on to mark the bookings.
                 Dim WriteFilesResult As DatevCommunicator.ValidateAutoExportResult = Me.DatevCommunicator.SetData(ExportID)
-                _DatevImportResult = WriteFilesResult
+                DatevImportResult = WriteFilesResult
                 If WriteFilesResult = DatevCommunicator.ValidateAutoExportResult.FilesMissing OrElse WriteFilesResult = DatevCommunicator.ValidateAutoExportResult.TotalFailure Then
-                    _NoError = False
+                    NoError = False
                 End If
             End If
 
             ' Bookings are marked as transferred only after DATEV has received them; marking
             ' earlier would flag batches that never arrived.
-            If _NoError Then
-                _NoError = Me.SQLCommunicator.SetTransferredToDatev(ExportID)
+            If NoError Then
+                NoError = Me.SQLCommunicator.SetTransferredToDatev(ExportID)
             End If
             Save(False)
         Catch ex As Exception
             Me.Protocol.AddLogEntry(ProtocolStatus.StatusError, "Beim Exportieren der Buchungen nach Datev ist ein schwerer Fehler aufgetreten." & vbNewLine & "Details:" & vbNewLine & ex.Message & vbNewLine & ex.StackTrace)
-            Return _DatevImportResult
+            Return DatevImportResult
         End Try
 
-        Return _DatevImportResult
+        Return DatevImportResult
     End Function
 
     ''' <summary>
@@ -451,12 +450,12 @@ Friend Class Converter
     ''' A new database gets its one settings row, without DBNull in any column.
     ''' </summary>
     Friend Sub CreateDatabase(ByVal DataSetToFill As DataSet)
-        Dim _DataBase As DataBase = CType(DataSetToFill, DataBase)
-        Dim Settings As DataBase.tabSettingsRow = _DataBase.tabSettings.NewtabSettingsRow
-        For Each Column As DataColumn In _DataBase.tabSettings.Columns
+        Dim NewDataBase As DataBase = CType(DataSetToFill, DataBase)
+        Dim Settings As DataBase.tabSettingsRow = NewDataBase.tabSettings.NewtabSettingsRow
+        For Each Column As DataColumn In NewDataBase.tabSettings.Columns
             Settings(Column) = If(Column.DataType Is GetType(String), "", Convert.ChangeType(0, Column.DataType))
         Next
-        _DataBase.tabSettings.AddtabSettingsRow(Settings)
+        NewDataBase.tabSettings.AddtabSettingsRow(Settings)
         _DataBaseCreated = True
     End Sub
 
@@ -464,9 +463,7 @@ Friend Class Converter
                                     ByVal CurrentDataBaseVersion As String,
                                     ByVal RequiredDataBaseVersion As String) As Boolean
 
-        Dim Result As Boolean = False
-
-        Return Result
+        Return False
     End Function
 
     Public ReadOnly Property ProductName As String Implements IrenbeZo.ProductName
@@ -522,13 +519,12 @@ Friend Class Converter
 
 #Region "IDisposable Support"
     Private _DisposedValue As Boolean = False ' Dient zur Erkennung redundanter Aufrufe.
-    Private disposedValue As Boolean ' Dient zur Erkennung redundanter Aufrufe.
 
     ''' <summary>
     ''' Only the XML database manager is closed; the other helpers are just released.
     ''' </summary>
     Protected Overridable Sub Dispose(disposing As Boolean)
-        If disposedValue = False Then
+        If _DisposedValue = False Then
             If disposing Then
                 If (_XMLDBManager Is Nothing) = False Then
                     _XMLDBManager.Close()
@@ -551,7 +547,7 @@ Friend Class Converter
                 End If
             End If
         End If
-        disposedValue = True
+        _DisposedValue = True
     End Sub
 
     ' This code added by Visual Basic to correctly implement the disposable pattern.
