@@ -18,7 +18,7 @@ Friend Class Settings
     Private _SQLServerNameValidator As ixnoviaUniversal.Validators.StringValidator = Nothing
     Private _SQLServerLoginValidator As ixnoviaUniversal.Validators.StringValidator = Nothing
     Private _SQLServerPasswordValidator As ixnoviaUniversal.Validators.StringValidator = Nothing
-    Private _SQLServeDatabaseNameValidator As ixnoviaUniversal.Validators.StringValidator = Nothing
+    Private _SQLServerDatabaseNameValidator As ixnoviaUniversal.Validators.StringValidator = Nothing
 
     Private _PathValidator As ixnoviaUniversal.Validators.PathValidator = Nothing
     Private _FolderValidator As ixnoviaUniversal.Validators.PathValidator = Nothing
@@ -83,8 +83,8 @@ Friend Class Settings
         End With
 
         '*** SQLServerDatabaseName ***
-        _SQLServeDatabaseNameValidator = New ixnoviaUniversal.Validators.StringValidator("SQLServerDatabaseName")
-        With _SQLServeDatabaseNameValidator
+        _SQLServerDatabaseNameValidator = New ixnoviaUniversal.Validators.StringValidator("SQLServerDatabaseName")
+        With _SQLServerDatabaseNameValidator
             .GeneralMessage = 10
         End With
 
@@ -296,7 +296,7 @@ Friend Class Settings
 
 
             Case "SQLServerDatabaseName"
-                If _SQLServeDatabaseNameValidator.Validate(Value) = False Then ErrorMessageID = CInt(_SQLServeDatabaseNameValidator.GeneralMessage)
+                If _SQLServerDatabaseNameValidator.Validate(Value) = False Then ErrorMessageID = CInt(_SQLServerDatabaseNameValidator.GeneralMessage)
 
             Case "ExportPath"
                 If _PathValidator.Validate(Value) = False Then ErrorMessageID = CInt(_PathValidator.GeneralMessage)

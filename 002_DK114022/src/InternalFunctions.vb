@@ -1,6 +1,5 @@
 Friend Class InternalFunctions
     Private _Converter As Converter = Nothing
-    Private _DataHolding As Boolean = False
 
     Friend Sub New(ByVal Converter As Converter)
 
@@ -26,12 +25,7 @@ Friend Class InternalFunctions
     End Sub
 
     Private Sub HoldData_CheckedChanged(sender As Object, e As EventArgs) Handles HoldData.CheckedChanged
-        If HoldData.Checked Then
-            _DataHolding = True
-        Else
-            _DataHolding = False
-        End If
-        _Converter.Settings.SettingsRow.HoldData = _DataHolding
+        _Converter.Settings.SettingsRow.HoldData = HoldData.Checked
         _Converter.Settings.SettingsRow.AcceptChanges()
     End Sub
 

@@ -13,9 +13,7 @@ Friend Class InternalTables
         CenterToScreen()
         _Converter = Converter
         Dim TableNames As New List(Of String)
-        Dim tableIndex As Integer = -1
         For Each myTable As DataTable In _Converter.DataSet.Tables
-            tableIndex += 1
             TableNames.Add(myTable.TableName)
         Next
         ' The names are sorted alphabetically, so the combo order does not follow the DataSet

@@ -27,17 +27,16 @@ Public Class Main
     Private Sub frmMain_Load(sender As Object, e As EventArgs) Handles Me.Load
         ' Passed to ShowSplash as seconds, so the start screen closes itself after one second.
         ' Zero, as used by the info button, selects the constructor without a close time.
-        Const NO_DATABASE_NAME As Integer = 1
+        Const AUTO_CLOSE_SECONDS As Integer = 1
 
         _Converter = New Converter
         Me.Text = _Converter.ProductName
         Try
             Converter.Messenger.Message(42).Show()
             Dim FBD As New FolderBrowserDialog() With {.SelectedPath = "", .ShowNewFolderButton = True}
-            Dim Res As Windows.Forms.DialogResult = FBD.ShowDialog()
-            Dim Pth As String = FBD.SelectedPath
-            _Converter.Init(Pth)
-            ShowSplash(NO_DATABASE_NAME)
+            FBD.ShowDialog()
+            _Converter.Init(FBD.SelectedPath)
+            ShowSplash(AUTO_CLOSE_SECONDS)
             If (_Converter.DataBaseCreated) Then
                 Converter.Messenger.Message(5).Show()
             End If
@@ -203,8 +202,8 @@ Public Class Main
         Me.Close()
     End Sub
     Private Sub ToolStripButtonInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButtonInfo.Click
-        Const NO_DATABASE_NAME As Integer = 0
-        ShowSplash(NO_DATABASE_NAME)
+        Const AUTO_CLOSE_SECONDS As Integer = 0
+        ShowSplash(AUTO_CLOSE_SECONDS)
     End Sub
     Private Sub frmMain_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles Me.KeyPress
         ' Interne Funktionen ausführen
@@ -326,9 +325,9 @@ Public Class Main
     End Sub
     Private Sub ShowSplash(ByVal AutoCloseSeconds As Integer)
         If AutoCloseSeconds > 0 Then
-            Dim Splash As New renbeZo.renbeZo(CType(_Converter, renbeZo.IrenbeZo), AutoCloseSeconds)
+            Dim Splash As New renbeZo.renbeZo(_Converter, AutoCloseSeconds)
         Else
-            Dim Splash As New renbeZo.renbeZo(CType(_Converter, renbeZo.IrenbeZo))
+            Dim Splash As New renbeZo.renbeZo(_Converter)
         End If
     End Sub
     Private Sub CheckLicence()

@@ -60,11 +60,11 @@ Friend Class Universal
             For Each col As System.Windows.Forms.DataGridViewColumn In Grid.Columns
                 If col.Visible = True Then
                     Dim xlbCell As Microsoft.Office.Interop.Excel.Range = DirectCast(ws.Cells(rowIdx, colIdx), Microsoft.Office.Interop.Excel.Range)
-                    Dim manChar As String = col.HeaderText
+                    Dim HeaderText As String = col.HeaderText
                     ' Excel breaks lines in a cell at LF alone, so CRLF from a multi-line
                     ' header becomes LF.
-                    manChar = manChar.Replace(Chr(13) & Chr(10), Chr(10))
-                    xlbCell.Value = manChar
+                    HeaderText = HeaderText.Replace(Chr(13) & Chr(10), Chr(10))
+                    xlbCell.Value = HeaderText
                     xlbCell.Interior.ColorIndex = 15
                     xlbCell.HorizontalAlignment = Microsoft.Office.Interop.Excel.XlHAlign.xlHAlignCenter
                     xlbCell.Font.Bold = True
